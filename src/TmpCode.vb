@@ -21,7 +21,7 @@ Public Module TmpCode
         Dim DeskTopPath As String = System.Environment.GetFolderPath(Environment.SpecialFolder.Desktop)
         Dim DsktpLnk As String = Path.Combine(DeskTopPath, String.Format("{0}.lnk", BelsaNo))
 
-        Dim Iwsxdll As Assembly = Assembly.LoadFile(Path.Combine(_base, "Interop.IWshRuntimeLibrary.dll"))
+        Dim Iwsxdll As Assembly = Assembly.LoadFile(Path.GetFullPath(Path.Combine(_base, "Interop.IWshRuntimeLibrary.dll")))
 
         Dim param As Object() = {DsktpLnk}
         Dim obj As Object = Iwsxdll.CreateInstance("IWshRuntimeLibrary.WshShellClass")
