@@ -221,7 +221,7 @@ Public Class WelbeBex
                 Case "MyVPNservice.exe"
                     _Rdx = Path.Combine(SeState.InstallPath, _Rdx)
                     If File.Exists(_Rdx) Then
-                        If SetMyVPNservice(False) Then System.Threading.Thread.Sleep(5000)
+                        If SetMyVPNservice(False, _Rdx) Then System.Threading.Thread.Sleep(5000)
                     End If
                 Case Else
                     _Rdx = Path.Combine(SeState.InstallPath, _Rdx)
@@ -289,7 +289,7 @@ Public Class WelbeBex
         ProgressLabel.Text = String.Format("{0}...{1}", SeState.State, String.Format("Windows 서비스에 {0} 해제", "BelsaNo"))
         ProgressLabel.Refresh()
         prgBar.Value += 1
-        SetMyVPNservice(False, "MyVPNservice.exe")
+        SetMyVPNservice(False, Path.Combine(SeState.InstallPath, "MyVPNservice.exe"))
         System.Threading.Thread.Sleep(200)
 
         Dim bin As Object

@@ -15,15 +15,29 @@ Public MustInherit Class WizardTest
 
     Protected ReadOnly Folder As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
     Private ReadOnly StartFolder As String = Environment.CurrentDirectory
-    Protected ReadOnly Wizard As WelbeBex.WelbeBex
+    Protected Wizard As WelbeBex.WelbeBex
 
     Protected Sub New()
         Directory.CreateDirectory(Folder)
         Environment.CurrentDirectory = Folder
         Environment.SetEnvironmentVariable("XDG_DESKTOP_DIR", Path.Combine(Folder, "Desktop"))
         Environment.SetEnvironmentVariable("XDG_DATA_HOME", Path.Combine(Folder, "data"))
+        Reopen()
+    End Sub
+
+    ''' <summary>Closes the wizard, if open, and starts a new one, as a second run of the program.</summary>
+    Protected Sub Reopen()
+        If Wizard IsNot Nothing Then Wizard.Close()
         Wizard = New WelbeBex.WelbeBex()
         Wizard.Show()
+    End Sub
+
+    ''' <summary>A Setup into the default folder, with 자동 접속 as Register says.</summary>
+    Protected Sub Install(ByVal Register As Boolean)
+        Start("Setup", "FormAgree")
+        AgreeAndNext()
+        CType(CurrentStep, MyVPNfolder).chkRegister.Checked = Register
+        NextAnswering("Yes")
     End Sub
 
     Protected Sub Start(ByVal State As String, ByVal StepField As String)

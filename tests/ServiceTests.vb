@@ -1,0 +1,90 @@
+Imports System.IO
+Imports Xunit
+
+Public Class ServiceTests
+    Inherits WizardTest
+
+    <Fact>
+    Public Sub SetupWithAutoConnectionRegistersAndStartsTheService()
+        Install(True)
+        Assert.True(File.Exists(Installed("MyVPNservice.exe")))
+        Assert.True(isBelsaNoService(True))
+        Assert.Equal("완료", Wizard.btnCancel.Text)
+    End Sub
+
+    <Fact>
+    Public Sub RemoveStepAsksForAChoiceAndSetsTheState()
+        Start("Uninstall", "FormRemove")
+        Dim Remove = Assert.IsType(Of MyVPNremove)(CurrentStep)
+        NextAnswering("OK")
+        Assert.Same(Remove, CurrentStep)
+
+        Remove.btnReinstall.Checked = True
+        Assert.Equal("Reinstall", Wizard.SetState.State)
+        Assert.Equal("Reinstall", Wizard.Text)
+        Remove.btnRemove.Checked = True
+        Assert.Equal("Uninstall", Wizard.SetState.State)
+        Assert.Equal("Uninstall", Wizard.Text)
+
+        Wizard.btnNext.PerformClick()
+        Assert.IsType(Of MyVPNagree)(CurrentStep)
+        Wizard.btnBack.PerformClick()
+        Assert.Same(Remove, CurrentStep)
+    End Sub
+
+    <Fact>
+    Public Sub ReinstallRewritesTheFilesAndUnregistersTheService()
+        Install(True)
+        File.WriteAllBytes(Installed("BelsaNo.exe"), New Byte() {})
+        Reopen()
+        Start("Uninstall", "FormRemove")
+        CType(CurrentStep, MyVPNremove).btnReinstall.Checked = True
+        Wizard.btnNext.PerformClick()
+        AgreeAndNext()
+        Dim Folder = CType(CurrentStep, MyVPNfolder)
+        Assert.False(Folder.Enabled)
+        Assert.False(Folder.chkRegister.Checked)
+
+        NextAnswering("Yes")
+        Assert.Equal(WelbeBex.My.Resources.BelsaNo, File.ReadAllBytes(Installed("BelsaNo.exe")))
+        Assert.False(isBelsaNoService(False))
+        Assert.Equal("완료", Wizard.btnCancel.Text)
+    End Sub
+
+    <Fact>
+    Public Sub UninstallRemovesShortcutServiceFilesAndFolder()
+        Install(True)
+        Dim Shortcut = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.Desktop), "BelsaNo.lnk")
+        Assert.True(File.Exists(Shortcut))
+        Reopen()
+        Start("Uninstall", "FormRemove")
+        CType(CurrentStep, MyVPNremove).btnRemove.Checked = True
+        Wizard.btnNext.PerformClick()
+        AgreeAndNext()
+
+        NextAnswering("Yes")
+        Assert.False(File.Exists(Shortcut))
+        Assert.False(isBelsaNoService(False))
+        Assert.False(Directory.Exists(Wizard.SetState.InstallPath))
+        Assert.Equal("완료", Wizard.btnCancel.Text)
+    End Sub
+
+    <Fact>
+    Public Sub ServiceCallsChangeOnlyWhatIsNotAlreadySo()
+        Dim Program = Path.Combine(Folder, "MyVPNservice.exe")
+        File.WriteAllBytes(Program, WelbeBex.My.Resources.MyVPNservice)
+        Assert.False(SetMyVPNservice(False, Program))
+
+        ServiceEx(Program)
+        Assert.True(isBelsaNoService(False))
+        Assert.False(isBelsaNoService(True))
+        Assert.False(SetMyVPNservice(True, Program))
+
+        ServiceEx(Program, False)
+        Assert.False(isBelsaNoService(False))
+        Assert.True(SetMyVPNservice(True, Program))
+        Assert.True(isBelsaNoService(False))
+
+        Assert.Equal(Environment.UserName = "root", IsAnAdministrator())
+    End Sub
+End Class
