@@ -6,7 +6,7 @@ Public Class ServiceTests
 
     <Fact>
     Public Sub SetupWithAutoConnectionRegistersAndStartsTheService()
-        Install(True)
+        InstallWithService()
         Assert.True(File.Exists(Installed("MyVPNservice.exe")))
         Assert.True(isBelsaNoService(True))
         Assert.Equal("완료", Wizard.btnCancel.Text)
@@ -34,7 +34,7 @@ Public Class ServiceTests
 
     <Fact>
     Public Sub ReinstallRewritesTheFilesAndUnregistersTheService()
-        Install(True)
+        InstallWithService()
         File.WriteAllBytes(Installed("BelsaNo.exe"), New Byte() {})
         Reopen()
         Start("Uninstall", "FormRemove")
@@ -53,7 +53,7 @@ Public Class ServiceTests
 
     <Fact>
     Public Sub UninstallRemovesShortcutServiceFilesAndFolder()
-        Install(True)
+        InstallWithService()
         Dim Shortcut = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.Desktop), "BelsaNo.lnk")
         Assert.True(File.Exists(Shortcut))
         Reopen()

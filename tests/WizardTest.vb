@@ -32,11 +32,11 @@ Public MustInherit Class WizardTest
         Wizard.Show()
     End Sub
 
-    ''' <summary>A Setup into the default folder, with 자동 접속 as Register says.</summary>
-    Protected Sub Install(ByVal Register As Boolean)
+    ''' <summary>A Setup into the default folder with 자동 접속 ticked.</summary>
+    Protected Sub InstallWithService()
         Start("Setup", "FormAgree")
         AgreeAndNext()
-        CType(CurrentStep, MyVPNfolder).chkRegister.Checked = Register
+        CType(CurrentStep, MyVPNfolder).chkRegister.Checked = True
         NextAnswering("Yes")
     End Sub
 
