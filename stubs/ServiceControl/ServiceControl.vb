@@ -24,19 +24,19 @@ Namespace System.ServiceProcess
 
         Public ReadOnly Property Status As ServiceControllerStatus
             Get
-                Dim Row = ServiceTable.Read().FirstOrDefault(Function(Item) Item(0) = ServiceName)
-                If Row Is Nothing Then Throw New InvalidOperationException(String.Format("Service {0} was not found.", ServiceName))
-                Return CType([Enum].Parse(GetType(ServiceControllerStatus), Row(2)), ServiceControllerStatus)
+                Return CType([Enum].Parse(GetType(ServiceControllerStatus), RowIn(ServiceTable.Read())(2)), ServiceControllerStatus)
             End Get
         End Property
 
         Public Sub Start()
-            ServiceTable.Change(Sub(Rows)
-                                    Dim Row = Rows.FirstOrDefault(Function(Item) Item(0) = ServiceName)
-                                    If Row Is Nothing Then Throw New InvalidOperationException(String.Format("Service {0} was not found.", ServiceName))
-                                    Row(2) = ServiceControllerStatus.Running.ToString()
-                                End Sub)
+            ServiceTable.Change(Sub(Rows) RowIn(Rows)(2) = ServiceControllerStatus.Running.ToString())
         End Sub
+
+        Private Function RowIn(ByVal Rows As List(Of String())) As String()
+            Dim Row = Rows.FirstOrDefault(Function(Item) Item(0) = ServiceName)
+            If Row Is Nothing Then Throw New InvalidOperationException(String.Format("Service {0} was not found.", ServiceName))
+            Return Row
+        End Function
 
         Public Sub Close()
         End Sub
