@@ -52,7 +52,9 @@ Public Module TmpCode
         Else
             If oService IsNot Nothing Then
                 System.Configuration.Install.ManagedInstallerClass.InstallHelper(New String() {"/u", Path})
-                ServiceEx(Path, Entry, Start, ServiceName)
+                ' A service that is still listed is only marked for deletion; it goes once the
+                ' handles to it, this one among them, are closed.
+                oService.Close()
             End If
         End If
 
@@ -150,23 +152,23 @@ Public Module TmpCode
     ''' <summary>
     ''' Byte arrays are written as they are, and strings in the system's default ANSI code page. Any
     ''' other type leaves an empty file. File.Create truncates an existing file, and a Nothing obj
-    ''' ends in the catch and returns False.
+    ''' ends in the catch, with the file closed, and returns False.
     ''' </summary>
     Public Function Write(ByRef obj As Object, ByVal path As String) As Boolean
         Try
-            Dim ufile As FileStream = File.Create(path)
+            Using ufile As FileStream = File.Create(path)
 
-            Dim _byte() As Byte
-            If obj.GetType Is GetType(Byte()) Then
-                _byte = CType(obj, Byte())
-                ufile.Write(_byte, 0, _byte.Length)
-            ElseIf obj.GetType Is GetType(String) Then
-                Dim data As String = CStr(obj)
-                _byte = System.Text.Encoding.Default.GetBytes(data)
-                ufile.Write(_byte, 0, _byte.Length)
-            End If
+                Dim _byte() As Byte
+                If obj.GetType Is GetType(Byte()) Then
+                    _byte = CType(obj, Byte())
+                    ufile.Write(_byte, 0, _byte.Length)
+                ElseIf obj.GetType Is GetType(String) Then
+                    Dim data As String = CStr(obj)
+                    _byte = System.Text.Encoding.Default.GetBytes(data)
+                    ufile.Write(_byte, 0, _byte.Length)
+                End If
 
-            ufile.Close()
+            End Using
         Catch ex As Exception
             Return False
         End Try
