@@ -65,6 +65,7 @@ Public Class MyVPNfolder
     End Sub
 
     Private Sub MyVPNfolder_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
-        FolderLabel.Text = String.Format("{0} 설치 폴더를 선택해주세요", "BelsaNo")
+        ' A locked step keeps the notice that New appended.
+        If Me.Enabled Then FolderLabel.Text = String.Format("{0} 설치 폴더를 선택해주세요", "BelsaNo")
     End Sub
 End Class
