@@ -179,6 +179,8 @@ Public Class WelbeBex
             Case GetType(MyVPNfolder).ToString
                 btnNext.Enabled = True
                 btnNext.Enabled = True
+                ' Setup starts at the licence, so there is no step before it.
+                Me.btnBack.Visible = SetState.State <> "Setup"
                 Me.FormContainer.Controls.Add(FormAgree)
         End Select
     End Sub
@@ -213,7 +215,7 @@ Public Class WelbeBex
             Select Case _Rdx
                 Case "Interop.IWshRuntimeLibrary.dll"
                     _Rdx = Path.Combine(SeState.InstallPath, _Rdx)
-                Case "BelsaNo"
+                Case "BelsaNo.exe"
                     _Rdx = Path.Combine(SeState.InstallPath, _Rdx)
                     Call Kill(_Rdx)
                 ' An existing service executable is unregistered first, then a 5 second wait
@@ -228,11 +230,11 @@ Public Class WelbeBex
 
             End Select
             ' A failed write is retried once after ending any process with the file's base name;
-            ' the retry's result is not checked.
+            ' a failed retry is reported.
             If Not Write(bin, _Rdx) Then
                 Kill(_Rdx)
                 System.Threading.Thread.Sleep(1000)
-                Write(bin, _Rdx)
+                If Not Write(bin, _Rdx) Then MessageBox.Show(String.Format("{0} 파일을 쓰지 못했습니다", _Rdx), "BelsaNo")
             Else
                 System.Threading.Thread.Sleep(500)
             End If
@@ -303,7 +305,7 @@ Public Class WelbeBex
             _Rdx = item.Replace("_", ".")
             Select Case _Rdx
                 Case "Interop.IWshRuntimeLibrary.dll"
-                    _Rdx = Path.Combine(System.Environment.CurrentDirectory, _Rdx)
+                    _Rdx = Path.Combine(SeState.InstallPath, _Rdx)
                 Case "BelsaNo.exe"
                     _Rdx = Path.Combine(SeState.InstallPath, _Rdx)
                 Case "MyVPNservice.exe"
@@ -325,14 +327,18 @@ Public Class WelbeBex
         ProgressLabel.Refresh()
 
 
-        ' The recursive delete also removes files not in the list, and throws if the folder does
-        ' not exist.
-        Directory.Delete(SeState.InstallPath, True)
+        ' The recursive delete also removes files not in the list. It throws if a file stays
+        ' locked or the folder does not exist, and the label then shows the failure.
+        Try
+            Directory.Delete(SeState.InstallPath, True)
+            ProgressLabel.Text = String.Format("{0}을(를) 완료하였습니다", SeState.State)
+        Catch ex As Exception
+            ProgressLabel.Text = String.Format("{0}을(를) 완료하지 못했습니다: {1}", SeState.State, ex.Message)
+        End Try
         btnNext.Visible = False
         btnBack.Visible = False
         btnCancel.Text = "완료"
         btnCancel.Enabled = True
-        ProgressLabel.Text = String.Format("{0}을(를) 완료하였습니다", SeState.State)
     End Sub
 
     ''' <summary>

@@ -56,17 +56,25 @@ Public Class ServiceTests
         InstallWithService()
         Dim Shortcut = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.Desktop), "BelsaNo.lnk")
         Assert.True(File.Exists(Shortcut))
+        UninstallAnsweringYes()
+        Assert.False(File.Exists(Shortcut))
+        Assert.False(isBelsaNoService(False))
+        Assert.False(Directory.Exists(Wizard.SetState.InstallPath))
+        Assert.Equal("완료", Wizard.btnCancel.Text)
+
+        ' Once the folder is gone, another Uninstall shows its failure and can still be closed.
+        UninstallAnsweringYes()
+        Assert.Contains("완료하지 못했습니다", CType(CurrentStep, MyVPNprogress).ProgressLabel.Text)
+        Assert.True(Wizard.btnCancel.Enabled)
+    End Sub
+
+    Private Sub UninstallAnsweringYes()
         Reopen()
         Start("Uninstall", "FormRemove")
         CType(CurrentStep, MyVPNremove).btnRemove.Checked = True
         Wizard.btnNext.PerformClick()
         AgreeAndNext()
-
         NextAnswering("Yes")
-        Assert.False(File.Exists(Shortcut))
-        Assert.False(isBelsaNoService(False))
-        Assert.False(Directory.Exists(Wizard.SetState.InstallPath))
-        Assert.Equal("완료", Wizard.btnCancel.Text)
     End Sub
 
     <Fact>

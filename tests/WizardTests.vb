@@ -70,6 +70,13 @@ Public Class WizardTests
 
     <Fact>
     Public Sub BackReturnsToThePreviousStepAndCancelCloses()
+        Start("Setup", "FormAgree")
+        AgreeAndNext()
+        Wizard.btnBack.PerformClick()
+        Assert.IsType(Of MyVPNagree)(CurrentStep)
+        Assert.False(Wizard.btnBack.Visible)
+
+        Reopen()
         Start("Update", "FormUpdate")
         Wizard.btnNext.PerformClick()
         AgreeAndNext()
