@@ -190,51 +190,51 @@ Public Class WelbeBex
     ''' once, so these additions must match the increments below, or Value exceeds Maximum and
     ''' throws.
     ''' </summary>
-    Private Sub Copy(ByRef prgBar As ProgressBar, ByRef ProgressLabel As Label, ByRef SeState As SetupState)
+    Private Sub Copy(ByRef prgBar As ProgressBar, ByRef ProgressLabel As Label, ByRef Setup As SetupState)
         Dim lst() As String = {"Interop_IWshRuntimeLibrary.dll", "BelsaNo.exe", "MyVPNras.dll", "MyVPNservice.exe"}
 
         prgBar.Maximum = lst.Length
         prgBar.Value = 0
-        If SeState.Shortcut Then prgBar.Maximum += 1
-        If SeState.AutoConnection Then prgBar.Maximum += 2
+        If Setup.Shortcut Then prgBar.Maximum += 1
+        If Setup.AutoConnection Then prgBar.Maximum += 2
 
         ' CreateDirectory also creates any missing parent folders.
-        If Not Directory.Exists(SeState.InstallPath) Then Directory.CreateDirectory(SeState.InstallPath)
+        If Not Directory.Exists(Setup.InstallPath) Then Directory.CreateDirectory(Setup.InstallPath)
 
         Dim bin As Object
-        Dim _Rdx As String
+        Dim FilePath As String
         For Each item As String In lst
             prgBar.Value += 1
-            ProgressLabel.Text = String.Format("{0}...{1}", SeState.State, item)
+            ProgressLabel.Text = String.Format("{0}...{1}", Setup.State, item)
             ProgressLabel.Refresh()
             ' The resource key is the name without its extension, e.g. "MyVPNservice". The interop
             ' dll is stored as "Interop_IWshRuntimeLibrary", and its underscore becomes a dot in
             ' the written file name.
             bin = My.Resources.ResourceManager.GetObject(Path.GetFileNameWithoutExtension(item))
-            _Rdx = item.Replace("_", ".")
-            Select Case _Rdx
+            FilePath = item.Replace("_", ".")
+            Select Case FilePath
                 Case "Interop.IWshRuntimeLibrary.dll"
-                    _Rdx = Path.Combine(SeState.InstallPath, _Rdx)
+                    FilePath = Path.Combine(Setup.InstallPath, FilePath)
                 Case "BelsaNo.exe"
-                    _Rdx = Path.Combine(SeState.InstallPath, _Rdx)
-                    Call Kill(_Rdx)
+                    FilePath = Path.Combine(Setup.InstallPath, FilePath)
+                    Call Kill(FilePath)
                 ' An existing service executable is unregistered first, then a 5 second wait
                 ' follows before it is overwritten.
                 Case "MyVPNservice.exe"
-                    _Rdx = Path.Combine(SeState.InstallPath, _Rdx)
-                    If File.Exists(_Rdx) Then
-                        If SetMyVPNservice(False, _Rdx) Then System.Threading.Thread.Sleep(5000)
+                    FilePath = Path.Combine(Setup.InstallPath, FilePath)
+                    If File.Exists(FilePath) Then
+                        If SetMyVPNservice(False, FilePath) Then System.Threading.Thread.Sleep(5000)
                     End If
                 Case Else
-                    _Rdx = Path.Combine(SeState.InstallPath, _Rdx)
+                    FilePath = Path.Combine(Setup.InstallPath, FilePath)
 
             End Select
             ' A failed write is retried once after ending any process with the file's base name;
             ' a failed retry is reported.
-            If Not Write(bin, _Rdx) Then
-                Kill(_Rdx)
+            If Not Write(bin, FilePath) Then
+                Kill(FilePath)
                 System.Threading.Thread.Sleep(1000)
-                If Not Write(bin, _Rdx) Then MessageBox.Show(String.Format("{0} 파일을 쓰지 못했습니다", _Rdx), "BelsaNo")
+                If Not Write(bin, FilePath) Then MessageBox.Show(String.Format("{0} 파일을 쓰지 못했습니다", FilePath), "BelsaNo")
             Else
                 System.Threading.Thread.Sleep(500)
             End If
@@ -243,21 +243,21 @@ Public Class WelbeBex
 
         ' The shortcut comes after the loop because it loads Interop.IWshRuntimeLibrary.dll from
         ' the install folder, which exists only once copied.
-        If SeState.Shortcut Then
+        If Setup.Shortcut Then
             prgBar.Value += 1
-            ProgressLabel.Text = String.Format("{0}...{1}", SeState.State, "바탕화면 바로가기 아이콘 만들기")
+            ProgressLabel.Text = String.Format("{0}...{1}", Setup.State, "바탕화면 바로가기 아이콘 만들기")
             ProgressLabel.Refresh()
-            CreateShortCutOnDesktop(Path.Combine(SeState.InstallPath, "BelsaNo.exe"), SeState.InstallPath)
+            CreateShortCutOnDesktop(Path.Combine(Setup.InstallPath, "BelsaNo.exe"), Setup.InstallPath)
             System.Threading.Thread.Sleep(150)
         End If
-        If SeState.AutoConnection Then
-            ProgressLabel.Text = String.Format("{0}...{1}", SeState.State, String.Format("Windows 서비스에 {0} 등록", "BelsaNo"))
+        If Setup.AutoConnection Then
+            ProgressLabel.Text = String.Format("{0}...{1}", Setup.State, String.Format("Windows 서비스에 {0} 등록", "BelsaNo"))
             ProgressLabel.Refresh()
             prgBar.Value += 1
-            SetMyVPNservice(True, Path.Combine(SeState.InstallPath, "MyVPNservice.exe"))
+            SetMyVPNservice(True, Path.Combine(Setup.InstallPath, "MyVPNservice.exe"))
             System.Threading.Thread.Sleep(150)
 
-            ProgressLabel.Text = String.Format("{0}...{1}", SeState.State, String.Format("{0} 서비스를 시작합니다", "BelsaNo"))
+            ProgressLabel.Text = String.Format("{0}...{1}", Setup.State, String.Format("{0} 서비스를 시작합니다", "BelsaNo"))
             ProgressLabel.Refresh()
             prgBar.Value += 1
             Dim Service As ServiceProcess.ServiceController = GetWindowService("BelsaNo")
@@ -271,10 +271,10 @@ Public Class WelbeBex
         btnBack.Visible = False
         btnCancel.Text = "완료"
         btnCancel.Enabled = True
-        ProgressLabel.Text = String.Format("{0}을(를) 완료하였습니다", SeState.State)
+        ProgressLabel.Text = String.Format("{0}을(를) 완료하였습니다", Setup.State)
     End Sub
 
-    Private Sub Uninstall(ByRef prgBar As ProgressBar, ByRef ProgressLabel As Label, ByRef SeState As SetupState)
+    Private Sub Uninstall(ByRef prgBar As ProgressBar, ByRef ProgressLabel As Label, ByRef Setup As SetupState)
         Dim lst() As String = {"BelsaNo.exe", "MyVPNras.dll", "Interop_IWshRuntimeLibrary.dll", "MyVPNservice.exe"}
 
         ' 4 files + 3 steps (shortcut, service, folder) gives 7, matching the seven increments
@@ -283,57 +283,57 @@ Public Class WelbeBex
         prgBar.Value = 0
 
         prgBar.Value += 1
-        ProgressLabel.Text = String.Format("{0}...{1}", SeState.State, "바탕화면 바로가기 아이콘 삭제")
+        ProgressLabel.Text = String.Format("{0}...{1}", Setup.State, "바탕화면 바로가기 아이콘 삭제")
         ProgressLabel.Refresh()
         DeleteShortCut()
         System.Threading.Thread.Sleep(200)
 
-        ProgressLabel.Text = String.Format("{0}...{1}", SeState.State, String.Format("Windows 서비스에 {0} 해제", "BelsaNo"))
+        ProgressLabel.Text = String.Format("{0}...{1}", Setup.State, String.Format("Windows 서비스에 {0} 해제", "BelsaNo"))
         ProgressLabel.Refresh()
         prgBar.Value += 1
-        SetMyVPNservice(False, Path.Combine(SeState.InstallPath, "MyVPNservice.exe"))
+        SetMyVPNservice(False, Path.Combine(Setup.InstallPath, "MyVPNservice.exe"))
         System.Threading.Thread.Sleep(200)
 
         Dim bin As Object
-        Dim _Rdx As String
+        Dim FilePath As String
         For Each item As String In lst
             prgBar.Value += 1
-            ProgressLabel.Text = String.Format("{0}...{1}", SeState.State, item)
+            ProgressLabel.Text = String.Format("{0}...{1}", Setup.State, item)
             ProgressLabel.Refresh()
 
             bin = My.Resources.ResourceManager.GetObject(Path.GetFileNameWithoutExtension(item))
-            _Rdx = item.Replace("_", ".")
-            Select Case _Rdx
+            FilePath = item.Replace("_", ".")
+            Select Case FilePath
                 Case "Interop.IWshRuntimeLibrary.dll"
-                    _Rdx = Path.Combine(SeState.InstallPath, _Rdx)
+                    FilePath = Path.Combine(Setup.InstallPath, FilePath)
                 Case "BelsaNo.exe"
-                    _Rdx = Path.Combine(SeState.InstallPath, _Rdx)
+                    FilePath = Path.Combine(Setup.InstallPath, FilePath)
                 Case "MyVPNservice.exe"
-                    _Rdx = Path.Combine(SeState.InstallPath, _Rdx)
+                    FilePath = Path.Combine(Setup.InstallPath, FilePath)
                 Case Else
-                    _Rdx = Path.Combine(SeState.InstallPath, _Rdx)
+                    FilePath = Path.Combine(Setup.InstallPath, FilePath)
 
             End Select
             ' Each file's process is ended and given 1 second before the delete. DeleteFile
             ' swallows failures, so a locked file stays behind.
-            Kill(_Rdx)
+            Kill(FilePath)
             System.Threading.Thread.Sleep(1000)
-            DeleteFile(_Rdx)
+            DeleteFile(FilePath)
 
         Next
 
         prgBar.Value += 1
-        ProgressLabel.Text = String.Format("{0}...{1}", SeState.State, "폴더 삭제")
+        ProgressLabel.Text = String.Format("{0}...{1}", Setup.State, "폴더 삭제")
         ProgressLabel.Refresh()
 
 
         ' The recursive delete also removes files not in the list. It throws if a file stays
         ' locked or the folder does not exist, and the label then shows the failure.
         Try
-            Directory.Delete(SeState.InstallPath, True)
-            ProgressLabel.Text = String.Format("{0}을(를) 완료하였습니다", SeState.State)
+            Directory.Delete(Setup.InstallPath, True)
+            ProgressLabel.Text = String.Format("{0}을(를) 완료하였습니다", Setup.State)
         Catch ex As Exception
-            ProgressLabel.Text = String.Format("{0}을(를) 완료하지 못했습니다: {1}", SeState.State, ex.Message)
+            ProgressLabel.Text = String.Format("{0}을(를) 완료하지 못했습니다: {1}", Setup.State, ex.Message)
         End Try
         btnNext.Visible = False
         btnBack.Visible = False
