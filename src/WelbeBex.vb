@@ -217,7 +217,7 @@ Public Class WelbeBex
                     FilePath = Path.Combine(Setup.InstallPath, FilePath)
                 Case "BelsaNo.exe"
                     FilePath = Path.Combine(Setup.InstallPath, FilePath)
-                    Call Kill(FilePath)
+                    Call KillProcesses(FilePath)
                 ' An existing service executable is unregistered first, then a 5 second wait
                 ' follows before it is overwritten.
                 Case "MyVPNservice.exe"
@@ -232,7 +232,7 @@ Public Class WelbeBex
             ' A failed write is retried once after ending any process with the file's base name;
             ' a failed retry is reported.
             If Not Write(bin, FilePath) Then
-                Kill(FilePath)
+                KillProcesses(FilePath)
                 System.Threading.Thread.Sleep(1000)
                 If Not Write(bin, FilePath) Then MessageBox.Show(String.Format("{0} 파일을 쓰지 못했습니다", FilePath), "BelsaNo")
             Else
@@ -316,7 +316,7 @@ Public Class WelbeBex
             End Select
             ' Each file's process is ended and given 1 second before the delete. DeleteFile
             ' swallows failures, so a locked file stays behind.
-            Kill(FilePath)
+            KillProcesses(FilePath)
             System.Threading.Thread.Sleep(1000)
             DeleteFile(FilePath)
 
@@ -359,7 +359,7 @@ Public Class WelbeBex
     ''' Ends every process whose name matches the file's base name, e.g. "BelsaNo" for ...\BelsaNo.exe,
     ''' wherever it runs from. Always returns True.
     ''' </summary>
-    Private Function Kill(ByVal FilePath As String) As Boolean
+    Private Function KillProcesses(ByVal FilePath As String) As Boolean
         Dim Name As String = Path.GetFileNameWithoutExtension(FilePath)
 
         Dim ProcessList() As Process = Process.GetProcessesByName(Name)
