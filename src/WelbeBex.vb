@@ -21,7 +21,7 @@ Public Class WelbeBex
         Me.FormBorderStyle = Windows.Forms.FormBorderStyle.FixedSingle
 
         ' The resource key is "BelsaNo_IMG". If it is missing, Img is Nothing and Img.Size throws.
-        Dim Img As Image = My.Resources.ResourceManager.GetObject(String.Format("{0}_IMG", "BelsaNo".Replace("-", "")))
+        Dim Img As Image = My.Resources.BelsaNo_IMG
         LogoPic.Size = Img.Size
         LogoPic.Image = Img
 
@@ -178,7 +178,6 @@ Public Class WelbeBex
                 End Select
             Case GetType(MyVPNfolder).ToString
                 btnNext.Enabled = True
-                btnNext.Enabled = True
                 ' Setup starts at the licence, so there is no step before it.
                 Me.btnBack.Visible = SetState.State <> "Setup"
                 Me.FormContainer.Controls.Add(FormAgree)
@@ -294,14 +293,12 @@ Public Class WelbeBex
         SetMyVPNservice(False, Path.Combine(Setup.InstallPath, "MyVPNservice.exe"))
         System.Threading.Thread.Sleep(200)
 
-        Dim bin As Object
         Dim FilePath As String
         For Each item As String In lst
             prgBar.Value += 1
             ProgressLabel.Text = String.Format("{0}...{1}", Setup.State, item)
             ProgressLabel.Refresh()
 
-            bin = My.Resources.ResourceManager.GetObject(Path.GetFileNameWithoutExtension(item))
             FilePath = item.Replace("_", ".")
             Select Case FilePath
                 Case "Interop.IWshRuntimeLibrary.dll"
