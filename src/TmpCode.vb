@@ -15,18 +15,18 @@ Public Module TmpCode
     End Function
     ''' <summary>
     ''' The interop assembly is loaded by path and driven through reflection, so no compile-time
-    ''' reference is needed. It must already be present in _base.
+    ''' reference is needed. It must already be present in InteropFolder.
     ''' </summary>
-    Public Sub CreateShortCutOnDesktop(ByVal TargetPath As String, Optional ByVal _base As String = "")
+    Public Sub CreateShortCutOnDesktop(ByVal TargetPath As String, Optional ByVal InteropFolder As String = "")
         Dim DeskTopPath As String = System.Environment.GetFolderPath(Environment.SpecialFolder.Desktop)
-        Dim DsktpLnk As String = Path.Combine(DeskTopPath, String.Format("{0}.lnk", BelsaNo))
+        Dim ShortcutPath As String = Path.Combine(DeskTopPath, String.Format("{0}.lnk", BelsaNo))
 
-        Dim Iwsxdll As Assembly = Assembly.LoadFile(Path.GetFullPath(Path.Combine(_base, "Interop.IWshRuntimeLibrary.dll")))
+        Dim InteropAssembly As Assembly = Assembly.LoadFile(Path.GetFullPath(Path.Combine(InteropFolder, "Interop.IWshRuntimeLibrary.dll")))
 
-        Dim param As Object() = {DsktpLnk}
-        Dim obj As Object = Iwsxdll.CreateInstance("IWshRuntimeLibrary.WshShellClass")
+        Dim param As Object() = {ShortcutPath}
+        Dim obj As Object = InteropAssembly.CreateInstance("IWshRuntimeLibrary.WshShellClass")
         Dim shortcut_Obj As Object = obj.GetType().GetMethod("CreateShortcut").Invoke(obj, param)
-        Dim shortcut_type As Type = Iwsxdll.GetType("IWshRuntimeLibrary.IWshShortcut")
+        Dim shortcut_type As Type = InteropAssembly.GetType("IWshRuntimeLibrary.IWshShortcut")
         shortcut_type.GetProperty("TargetPath").SetValue(shortcut_Obj, TargetPath, Nothing)
         shortcut_type.GetProperty("WorkingDirectory").SetValue(shortcut_Obj, Path.GetDirectoryName(TargetPath), Nothing)
         ' "path, 0" selects the first icon in the executable.
@@ -36,11 +36,11 @@ Public Module TmpCode
     End Sub
     Public Sub DeleteShortCut()
         Dim DeskTopPath As String = System.Environment.GetFolderPath(Environment.SpecialFolder.Desktop)
-        Dim DsktpLnk As String = Path.Combine(DeskTopPath, String.Format("{0}.lnk", BelsaNo))
-        Dim Dlnk As New System.IO.FileInfo(DsktpLnk)
+        Dim ShortcutPath As String = Path.Combine(DeskTopPath, String.Format("{0}.lnk", BelsaNo))
+        Dim Shortcut As New System.IO.FileInfo(ShortcutPath)
 
-        If Dlnk.Exists Then
-            Dlnk.Delete()
+        If Shortcut.Exists Then
+            Shortcut.Delete()
         End If
     End Sub
 
