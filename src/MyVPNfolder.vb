@@ -1,35 +1,33 @@
 Public Class MyVPNfolder
-    '1. 설치 폴더를 선택하는 폼 클래스
-    Private PF As WelbeBex
-    ''' <summary>
-    ''' Must be False so this form can be placed inside another control as a wizard page.
-    ''' </summary>
+    '설치 폴더를 선택하는 폼 클래스
+    Private Wizard As WelbeBex
     Sub New(ByRef obj As WelbeBex)
 
         InitializeComponent()
         Me.FormBorderStyle = Windows.Forms.FormBorderStyle.None
+        ' Must be False so this form can be placed inside another control as a wizard page.
         Me.TopLevel = False
         Me.Dock = DockStyle.Fill
         Me.Visible = True
-        PF = obj
+        Wizard = obj
         txtPath.Enabled = False
 
-        Select Case PF.SetState.State
+        Select Case Wizard.SetState.State
             Case "Uninstall"      '제거
                 ' Disabling the form locks every child control at its current value.
                 Me.Enabled = False
                 FolderLabel.Text &= " (제거(Uninstall) 진행시 아래 내용을 설정할 수 없습니다)"
-                txtPath.Text = PF.SetState.BasePath
+                txtPath.Text = Wizard.SetState.BasePath
 
             Case "Reinstall"      '재설치
                 Me.Enabled = False
                 FolderLabel.Text &= " (재설치(Reinstall) 진행시 아래 내용을 설정할 수 없습니다)"
-                txtPath.Text = PF.SetState.BasePath
+                txtPath.Text = Wizard.SetState.BasePath
 
             Case "Update"
                 Me.Enabled = False
                 Dim CurDir As String = Environment.CurrentDirectory
-                If PF.SetState.BasePath = CurDir Then
+                If Wizard.SetState.BasePath = CurDir Then
                     chkBaseFolder.Checked = True
                 Else
                     chkBaseFolder.Checked = False
@@ -39,7 +37,7 @@ Public Class MyVPNfolder
                 ' this checkbox's handler may write.
                 txtPath.Text = CurDir
             Case Else
-                txtPath.Text = PF.SetState.BasePath
+                txtPath.Text = Wizard.SetState.BasePath
         End Select
 
 
@@ -54,10 +52,10 @@ Public Class MyVPNfolder
     Private Sub chkBaseFolder_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles chkBaseFolder.CheckedChanged
         If chkBaseFolder.Checked Then
             btnGetFolder.Enabled = False
-            ' PF is still Nothing here when the designer sets chkBaseFolder.Checked inside
-            ' InitializeComponent, which raises this event before the constructor assigns PF.
-            If Not PF Is Nothing Then
-                txtPath.Text = PF.SetState.BasePath
+            ' Wizard is still Nothing here when the designer sets chkBaseFolder.Checked inside
+            ' InitializeComponent, which raises this event before the constructor assigns Wizard.
+            If Not Wizard Is Nothing Then
+                txtPath.Text = Wizard.SetState.BasePath
             End If
         Else
             btnGetFolder.Enabled = True

@@ -1,8 +1,8 @@
 Public Class MyVPNremove
 
-    Private PF As WelbeBex
+    Private Wizard As WelbeBex
     ''' <summary>
-    ''' obj must not be Nothing, because both handlers use PF without a check.
+    ''' obj must not be Nothing, because both handlers use Wizard without a check.
     ''' </summary>
     Sub New(ByRef obj As WelbeBex)
         InitializeComponent()
@@ -10,7 +10,7 @@ Public Class MyVPNremove
         Me.TopLevel = False
         Me.Dock = DockStyle.Fill
         Me.Visible = True
-        PF = obj
+        Wizard = obj
     End Sub
 
     ''' <summary>
@@ -18,15 +18,15 @@ Public Class MyVPNremove
     ''' both handlers.
     ''' </summary>
     Private Sub btnReinstall_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles btnReinstall.CheckedChanged
-        PF.SetState.isRemove = False
-        PF.SetState.State = "Reinstall"
-        PF.ResetTitle()
+        Wizard.SetState.isRemove = False
+        Wizard.SetState.State = "Reinstall"
+        Wizard.ResetTitle()
     End Sub
 
     Private Sub btnRemove_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles btnRemove.CheckedChanged
-        PF.SetState.isRemove = True
-        PF.SetState.State = "Uninstall"
-        PF.ResetTitle()
+        Wizard.SetState.isRemove = True
+        Wizard.SetState.State = "Uninstall"
+        Wizard.ResetTitle()
     End Sub
 
     Private Sub MyVPNremove_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
